@@ -31,7 +31,6 @@ Public Class Enter_info
                     ' The form is hidden rather than closed because FormClosing ends the whole
                     ' process.
                     Me.Hide()
-                    Splash.timersplash.Enabled = True
                 Else
                     writeIni(strfilepath, "UserInfo", "Name", txtname.Text)
                     writeIni(strfilepath, "UserInfo", "Email", txtemail.Text)

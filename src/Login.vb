@@ -55,7 +55,7 @@ Public Class Login
         End Try
     End Sub
 
-    Private Sub fillUid()
+    Friend Sub fillUid()
         Try
             If con.State = ConnectionState.Closed Then
                 con.Open()

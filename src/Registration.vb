@@ -2,6 +2,7 @@ Imports Microsoft.Win32
 Public Class Registration
     Dim sdate, bdate, Rreg, pid, rpid, tact, Rmid, sno, rsno As String
     Dim remday As String
+    Dim noofdays As Integer
     Dim fromflag As String
     Dim expired As Boolean
     Private Sub Registration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -11,15 +12,15 @@ Public Class Registration
         reglater.Hide()
         Try
             remday = ReadIni(strfilepath, "REMS", "remday", "")
-            sdate = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS", "date", "")
+            sdate = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS", "Date", "")
             getcpuid()
             pid = cpuid
             tact = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS\rtier", "reg", "")
             If tact = "" Then
                 If sdate = "" Then
                     ' The first run stores the install time as a DateTime.ToBinary string, which
-                    ' fromBinary turns back into a Date. Registry value names ignore case, so this
-                    ' "Date" is the same value read as "date" above.
+                    ' fromBinary turns back into a Date. It is read above under the same name,
+                    ' "Date": value names keep their case on Mono.
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS", "Date", DateTime.Now.ToBinary.ToString, RegistryValueKind.String)
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS", "ver", "1.1.0", RegistryValueKind.String)
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS", "InstallDir", Application.StartupPath.ToString, RegistryValueKind.String)

@@ -213,6 +213,9 @@ Public Class company
                 pbimage.Refresh()
             Else
                 If MessageBox.Show("No Company has been stored yet." & vbNewLine & "Do you want add one.", "REMS", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+                    Dim newcompany As New company("New")
+                    newcompany.MdiParent = m
+                    newcompany.Show()
                 End If
                 ' Exit Sub still runs the Finally block.
                 Exit Sub

@@ -144,7 +144,7 @@ Public Class viewlogin_det
         sendErrorReport()
     End Sub
 
-    Private Sub dglogin_det_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub dglogin_det_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dglogin_det.CellFormatting
         If e.RowIndex = -1 Then
             Exit Sub
         End If
