@@ -42,7 +42,6 @@ Public Class Login
                 nu.BringToFront()
                 nu.Focus()
                 Me.WindowState = FormWindowState.Minimized
-                Me.ShowInTaskbar = False
             End If
 
         Catch ex As Exception

@@ -42,7 +42,6 @@ Public Class new_user
                     For Each f As Form In Application.OpenForms
                         If TypeOf f Is Login Then
                             CType(f, Login).fillUid()
-                            f.ShowInTaskbar = True
                             f.WindowState = FormWindowState.Normal
                         End If
                     Next
