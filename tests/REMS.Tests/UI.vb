@@ -18,10 +18,13 @@ Friend Module UI
     Friend ReadOnly Boxes As New List(Of String)
     ''' <summary>The answers to the next message boxes; a box beyond them is answered No.</summary>
     Friend ReadOnly Replies As New Queue(Of DialogResult)
+    ''' <summary>The file name typed into the next open or save dialog.</summary>
+    Friend FileAnswer As String
     ''' <summary>What the local HTTP server answers, by URL; any other URL gets 404.</summary>
     Friend ReadOnly Pages As New Dictionary(Of String, String)
     Private ReadOnly work As New Concurrent.BlockingCollection(Of Action)
     Private WithEvents boxTimer As System.Windows.Forms.Timer
+    Private dialogTicks As Integer
 
     ' REMS keeps config.ini and its logs beside REMS.exe (Application.StartupPath, from argv[0]);
     ' under the test host argv[0] is the host, so it is pointed at REMS.exe in the test folder.
@@ -33,10 +36,14 @@ Friend Module UI
         mono_runtime_set_main_args(1, {Path.Combine(Folder, "REMS.exe")})
         Environment.CurrentDirectory = Folder
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Folder, "registry"))
+        Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        Dim port As Integer = CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
         Dim server As New HttpListener
-        server.Prefixes.Add("http://*:18080/")
+        server.Prefixes.Add("http://*:" & port & "/")
         server.Start()
-        Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:18080")
+        Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & port)
         Dim http As New Thread(Sub() Serve(server)) With {.IsBackground = True}
         http.Start()
         Dim ui As New Thread(AddressOf Pump) With {.IsBackground = True}
@@ -49,7 +56,7 @@ Friend Module UI
             Dim context As HttpListenerContext = server.GetContext()
             Dim page As String = Nothing
             SyncLock Pages
-                Pages.TryGetValue(context.Request.Url.ToString(), page)
+                Pages.TryGetValue("http://" & context.Request.Url.Host & Uri.UnescapeDataString(context.Request.Url.PathAndQuery), page)
             End SyncLock
             Dim body As Byte() = Text.Encoding.UTF8.GetBytes(If(page, "not found"))
             context.Response.StatusCode = If(page Is Nothing, 404, 200)
@@ -69,13 +76,31 @@ Friend Module UI
 
     Private Sub boxTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles boxTimer.Tick
         For Each f As Form In Application.OpenForms
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                Boxes.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+            If f.Visible And f.GetType().Name = "MessageBoxForm" Then
+                Boxes.Add(f.Text & ": " & CStr(Field(f, "msgbox_text")))
                 f.DialogResult = If(Replies.Count > 0, Replies.Dequeue(), DialogResult.No)
+                Exit For
+            ElseIf f.Visible And f.GetType().Name = "DialogForm" Then
+                ' Mono's file dialog deadlocks when closed while it still draws thumbnails, so it is
+                ' given a second. Its form's owner holds the file name box and the Open/Save button.
+                dialogTicks += 1
+                If dialogTicks < 20 Then Exit For
+                dialogTicks = 0
+                Dim dialog As Object = Field(f, "owner")
+                CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = FileAnswer
+                CType(Field(dialog, "openSaveButton"), Button).PerformClick()
                 Exit For
             End If
         Next
     End Sub
+
+    Private Function Field(ByVal owner As Object, ByVal name As String) As Object
+        Dim type As Type = owner.GetType()
+        While type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            type = type.BaseType
+        End While
+        Return type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
+    End Function
 
     ''' <summary>Runs a test on the UI thread, after resetting what the program keeps.</summary>
     Friend Sub Run(ByVal test As Action)
