@@ -8,18 +8,23 @@ Public Class StartupTests
     Private Const Rems As String = "HKEY_LOCAL_MACHINE\Software\LanneRen\REMS"
 
     <Fact>
-    Public Sub EnterInfoSavesTheDetailsThatSplashReadsBack()
+    Public Sub EnterInfoSavesTheDetailsThatSplashReadsBackThenOneRegistrationOpens()
         Run(Sub()
                 File.WriteAllText("config.ini", "")
                 Dim info As New Enter_info
                 info.Show()
                 info.txtname.Text = "Jane Doe"
                 info.txtemail.Text = "jane@example.com"
-                info.cbccountry.SelectedItem = "Spain"
+                info.cbccountry.SelectedItem = "Others"
+                info.txtcountry.Text = "Narnia"
                 Leave(info.txtemail, info.txtname)
                 info.Button1.PerformClick()
                 WaitFor(Function() registeredname <> "")
-                Assert.Equal({"Jane Doe", "jane@example.com", "Spain"}, {registeredname, registeredemail, registeredcountry})
+                Assert.Equal({"Jane Doe", "jane@example.com", "Narnia"}, {registeredname, registeredemail, registeredcountry})
+                Opened(Of Registration)()
+                Threading.Thread.Sleep(500)
+                Application.DoEvents()
+                Assert.Single(Application.OpenForms.OfType(Of Registration)())
             End Sub)
     End Sub
 

@@ -171,6 +171,12 @@ Friend Module UI
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
+    ''' <summary>Clicks a cell of a grid, as the user's mouse would.</summary>
+    Friend Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+    End Sub
+
     ''' <summary>Moves the focus from one control to another, as the user's click would.</summary>
     Friend Sub Leave(ByVal from As Control, ByVal [to] As Control)
         from.Focus()
