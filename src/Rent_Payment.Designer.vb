@@ -63,7 +63,7 @@ Partial Class Rent_Payment
         '
         'txtrpid
         '
-        Me.txtrpid.Location = New System.Drawing.Point(150, 48)
+        Me.txtrpid.Location = New System.Drawing.Point(165, 48)
         Me.txtrpid.Name = "txtrpid"
         Me.txtrpid.ReadOnly = True
         Me.txtrpid.Size = New System.Drawing.Size(70, 22)
@@ -80,7 +80,7 @@ Partial Class Rent_Payment
         '
         'txtrent_id
         '
-        Me.txtrent_id.Location = New System.Drawing.Point(150, 79)
+        Me.txtrent_id.Location = New System.Drawing.Point(165, 79)
         Me.txtrent_id.Name = "txtrent_id"
         Me.txtrent_id.ReadOnly = True
         Me.txtrent_id.Size = New System.Drawing.Size(70, 22)
@@ -88,9 +88,9 @@ Partial Class Rent_Payment
         '
         'btnbrowse
         '
-        Me.btnbrowse.Location = New System.Drawing.Point(233, 79)
+        Me.btnbrowse.Location = New System.Drawing.Point(248, 78)
         Me.btnbrowse.Name = "btnbrowse"
-        Me.btnbrowse.Size = New System.Drawing.Size(67, 22)
+        Me.btnbrowse.Size = New System.Drawing.Size(67, 25)
         Me.btnbrowse.TabIndex = 0
         Me.btnbrowse.Text = "Browse"
         Me.btnbrowse.UseVisualStyleBackColor = True
@@ -109,7 +109,7 @@ Partial Class Rent_Payment
         Me.cbcmonth.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbcmonth.FormattingEnabled = True
         Me.cbcmonth.Items.AddRange(New Object() {"January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December"})
-        Me.cbcmonth.Location = New System.Drawing.Point(150, 111)
+        Me.cbcmonth.Location = New System.Drawing.Point(165, 111)
         Me.cbcmonth.Name = "cbcmonth"
         Me.cbcmonth.Size = New System.Drawing.Size(150, 24)
         Me.cbcmonth.TabIndex = 1
@@ -127,7 +127,7 @@ Partial Class Rent_Payment
         '
         Me.dtpdate_pay.CustomFormat = "dd/MM/yyyy"
         Me.dtpdate_pay.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpdate_pay.Location = New System.Drawing.Point(150, 143)
+        Me.dtpdate_pay.Location = New System.Drawing.Point(165, 143)
         Me.dtpdate_pay.Name = "dtpdate_pay"
         Me.dtpdate_pay.Size = New System.Drawing.Size(100, 22)
         Me.dtpdate_pay.TabIndex = 2
@@ -143,7 +143,7 @@ Partial Class Rent_Payment
         '
         'txtamount_paid
         '
-        Me.txtamount_paid.Location = New System.Drawing.Point(150, 176)
+        Me.txtamount_paid.Location = New System.Drawing.Point(165, 176)
         Me.txtamount_paid.Name = "txtamount_paid"
         Me.txtamount_paid.Size = New System.Drawing.Size(100, 22)
         Me.txtamount_paid.TabIndex = 3
@@ -159,7 +159,7 @@ Partial Class Rent_Payment
         '
         'txtbalance
         '
-        Me.txtbalance.Location = New System.Drawing.Point(150, 208)
+        Me.txtbalance.Location = New System.Drawing.Point(165, 208)
         Me.txtbalance.Name = "txtbalance"
         Me.txtbalance.ReadOnly = True
         Me.txtbalance.Size = New System.Drawing.Size(100, 22)
@@ -196,7 +196,7 @@ Partial Class Rent_Payment
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(320, 315)
+        Me.ClientSize = New System.Drawing.Size(335, 315)
         Me.Controls.Add(Me.lblmessage)
         Me.Controls.Add(Me.btnclose)
         Me.Controls.Add(Me.btnsave)
