@@ -162,4 +162,16 @@ Public Class MainWindowTests
                 Assert.False(Application.OpenForms.OfType(Of checking_updates)().Any())
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ClosingTheMainWindowWithScreensOpenAsksFirst()
+        Run(Sub()
+                m.Show()
+                m.LoginDetailsToolStripMenuItem.PerformClick()
+                m.Close()
+                Assert.Equal({"Confirm: Some screens are still open." & vbNewLine & "Do you want to close REMS?"}, Boxes)
+                Assert.True(m.Visible)
+                Assert.True(Opened(Of viewlogin_det)().Visible)
+            End Sub)
+    End Sub
 End Class

@@ -8,6 +8,18 @@ Public Class StartupTests
     Private Const Rems As String = "HKEY_LOCAL_MACHINE\Software\LanneRen\REMS"
 
     <Fact>
+    Public Sub TheStartAuthorizesREMSInTheFirewallAndShowsTheSplash()
+        Run(Sub()
+                Dim start As New mutexCheck
+                start.Show()
+                Opened(Of Splash)()
+                Dim app As HNetCfg.FwAuthorizedApplication = New HNetCfg.FwProfile().AuthorizedApplications.Last()
+                Assert.Equal({"REMS", Application.StartupPath & "\REMS.exe"}, {app.Name, app.ProcessImageFileName})
+                Assert.True(app.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EnterInfoSavesTheDetailsThatSplashReadsBackThenOneRegistrationOpens()
         Run(Sub()
                 File.WriteAllText("config.ini", "")
