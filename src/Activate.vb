@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' Opened by Registration's Register Now: takes the activation key, or sends a purchase request.
 ''' </summary>

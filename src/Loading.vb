@@ -1,5 +1,3 @@
-Imports System.Data.SqlServerCe
-
 ''' <summary>
 ''' Shown after a right password: records the login in login_det, then opens the main window.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Data.SqlServerCe
-
 ''' <summary>
 ''' The main window: an MDI container whose menu opens each screen once, inside it.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Data.SqlServerCe
-
 ''' <summary>
 ''' Records a payment against a rent detail. The balance is that rent detail's rent less the
 ''' amount paid.

@@ -1,5 +1,3 @@
-Imports System.Data.SqlServerCe
-
 ''' <summary>
 ''' Lists the customers, or only the one whose id is given. From the sale screen, choosing a row
 ''' starts a sale for that customer.

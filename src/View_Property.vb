@@ -1,5 +1,3 @@
-Imports System.Data.SqlServerCe
-
 ''' <summary>
 ''' From the sale screen, id is the chosen customer and the list holds the properties not yet
 ''' sold; choosing one fills the sale. From the rent details, id is a property, shown alone.

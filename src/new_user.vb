@@ -1,5 +1,3 @@
-Imports System.Data.SqlServerCe
-
 ''' <summary>
 ''' Opened by Login when no Admin user exists: creates the first user, of type Admin.
 ''' </summary>

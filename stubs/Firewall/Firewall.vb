@@ -1,8 +1,6 @@
 ' Stand-in for Windows Firewall's COM objects HNetCfg.FwMgr and HNetCfg.FwAuthorizedApplication.
 ' There is no COM here; CreateObject makes these classes by their ProgId. The firewall's list of
 ' authorized applications is kept for the life of the process. Only the members that REMS calls.
-Imports System.Collections.Generic
-Imports System.Runtime.InteropServices
 
 <ProgId("HNetCfg.FwMgr")>
 Public Class FwMgr

@@ -1,9 +1,6 @@
 ' Stand-in for WMI (System.Management), whose Mono build only throws NotImplementedException.
 ' It answers the one query REMS makes, Win32_Processor's ProcessorId, from this machine's
 ' /proc/cpuinfo. Only the members that REMS calls are here.
-Imports System.Collections.Generic
-Imports System.IO
-Imports System.Text.RegularExpressions
 
 Namespace System.Management
 

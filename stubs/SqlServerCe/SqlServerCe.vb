@@ -1,8 +1,6 @@
 ' Stand-in for SQL Server Compact (System.Data.SqlServerCe), which is Windows-only and not served.
 ' It keeps the database in the SQLite file that "Data Source" names, through Mono.Data.Sqlite;
 ' Password and Encrypt are ignored. Only the members that REMS calls are here.
-Imports System.Text.RegularExpressions
-Imports Mono.Data.Sqlite
 
 Namespace System.Data.SqlServerCe
 

@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports System.IO
-
 ''' <summary>
 ''' The main window and the screens its menu opens: company, email setup, login details, backup and
 ''' restore, bug report, error log and the update check.

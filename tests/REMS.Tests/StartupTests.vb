@@ -1,6 +1,3 @@
-Imports System.IO
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' The start: Enter_info and Splash, the trial in Registration, Activate, Login, new_user and Loading.
 ''' </summary>

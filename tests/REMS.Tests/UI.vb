@@ -1,11 +1,3 @@
-Imports System.IO
-Imports System.Net
-Imports System.Reflection
-Imports System.Runtime.ExceptionServices
-Imports System.Runtime.InteropServices
-Imports System.Threading
-Imports Microsoft.Win32
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
