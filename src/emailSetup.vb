@@ -202,7 +202,7 @@ Public Class emailSetup
 
     Private Sub emailSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If My.Settings.emailini <> "CREATED" Then
-            If File.Exists("Company\email.ini") = True Then
+            If File.Exists(strEmailFilePath) = True Then
                 My.Settings.emailini = "CREATED"
                 My.Settings.Save()
             Else
@@ -212,7 +212,7 @@ Public Class emailSetup
                 My.Settings.Save()
             End If
         Else
-            If File.Exists("Company\email.ini") = True Then
+            If File.Exists(strEmailFilePath) = True Then
             Else
                 MessageBox.Show("Email file is missing." & vbNewLine & _
                 "Application will create a new file but you will loose all the previous email profiles.", _

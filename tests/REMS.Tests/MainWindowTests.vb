@@ -61,6 +61,12 @@ Public Class MainWindowTests
                 Assert.Equal("Office|No", Sql("select ename||'|'||[delete] from email where eid='E1'"))
                 Assert.Equal("smtp.gmail.com:587", ReadIni(strEmailFilePath, "Office", "smtp", "") & ":" & ReadIni(strEmailFilePath, "office", "port", ""))
                 Assert.Equal("office@acme.example", ReadIni(strEmailFilePath, "Office", "emailfrom", ""))
+                Boxes.Clear()
+                m.EmailSetupToolStripMenuItem.PerformClick()
+                Opened(Of emailSetup)()
+                Assert.Empty(Boxes)
+                Assert.Equal("Office|No", Sql("select ename||'|'||[delete] from email"))
+                Assert.Equal("smtp.gmail.com", ReadIni(strEmailFilePath, "Office", "smtp", ""))
             End Sub)
     End Sub
 
