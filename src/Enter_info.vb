@@ -17,11 +17,10 @@ Public Class Enter_info
 
         Dim fromsplash As New Splash
 
-        If txtname.Text <> "" And txtemail.Text <> "" Then
+        If txtname.Text <> "" And txtemail.Text <> "" And Not (cbccountry.Text = "Others" And txtcountry.Text = "") Then
             If EmailAddressCheck(txtemail.Text) = True Then
                 If cbccountry.Text = "Others" Then
-                    ' With Others selected, the saved country comes from the free-text box, which
-                    ' may still be empty.
+                    ' With Others selected, the saved country comes from the free-text box.
                     writeIni(strfilepath, "UserInfo", "Name", txtname.Text)
                     writeIni(strfilepath, "UserInfo", "Email", txtemail.Text)
                     writeIni(strfilepath, "UserInfo", "Country", txtcountry.Text)
@@ -65,7 +64,7 @@ Public Class Enter_info
 
     Private Sub txtemail_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtemail.Leave
         If txtemail.Text <> "" Then
-            If EmailAddressCheck(txtemail.Text) = False And txtname.Text <> "" Then
+            If EmailAddressCheck(txtemail.Text) = False Then
                 If EmailAddressCheck(txtemail.Text) = False Then
                     lblmessage.Text = "Please enter a valid email"
                 End If

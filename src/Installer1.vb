@@ -43,8 +43,6 @@ Imports System.Configuration.Install
     End Sub
     Public Overrides Sub Commit(ByVal savedState As System.Collections.IDictionary)
         MyBase.Commit(savedState)
-        ' Commit opens the same page as Uninstall.
-        System.Diagnostics.Process.Start("http://product-site.example/its-bad-to-see-you-go.html")
     End Sub
     Public Overrides Sub Uninstall(ByVal savedState As System.Collections.IDictionary)
         MyBase.Uninstall(savedState)

@@ -43,13 +43,14 @@ Public Class Login
                 nu.Focus()
                 Me.WindowState = FormWindowState.Minimized
             End If
+            r.Close()
 
         Catch ex As Exception
             MessageBox.Show("Db is CLosed " & ex.Message, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             RealEstate.WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If (MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo,
                 MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes) Then
-                bwerror_login.RunWorkerAsync()
+                If Not bwerror_login.IsBusy Then bwerror_login.RunWorkerAsync()
             End If
         End Try
     End Sub
@@ -66,12 +67,13 @@ Public Class Login
                 cbcuid.Items.Add(r.GetString(0))
 
             End While
+            r.Close()
         Catch ex As Exception
             MessageBox.Show("Error " & ex.Message.ToString(), "Login", MessageBoxButtons.OK, MessageBoxIcon.Error)
             RealEstate.WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If (MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo,
                 MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes) Then
-                bwerror_login.RunWorkerAsync()
+                If Not bwerror_login.IsBusy Then bwerror_login.RunWorkerAsync()
             End If
         End Try
     End Sub
@@ -128,13 +130,14 @@ Public Class Login
             Else
                 MessageBox.Show("No Records to Display", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            r.Close()
 
         Catch ex As Exception
             MessageBox.Show("No Records to Display", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             RealEstate.WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If (MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo,
                 MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes) Then
-                bwerror_login.RunWorkerAsync()
+                If Not bwerror_login.IsBusy Then bwerror_login.RunWorkerAsync()
             End If
         End Try
 

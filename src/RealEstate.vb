@@ -32,8 +32,10 @@ Module RealEstate
                 con.Open()
             End If
             'Finding the last autogen id
-            sql = "SELECT count(" & id & ") FROM " & table
+            sql = "SELECT max(CAST(SUBSTRING(" & id & ", @start, 10) AS int)) FROM " & table
             cmd = New SqlCeCommand(sql, con)
+            'the number follows the n characters of the id's prefix
+            cmd.Parameters.AddWithValue("@start", n + 1)
             count = cmd.ExecuteScalar.ToString()
             If count <> "" Then
                 'If count <> "" then store value of id in last
@@ -46,7 +48,7 @@ Module RealEstate
             Return last + 1
         Catch ex As Exception
             MessageBox.Show("Error : " & ex.Message, "Autogen error")
-            Return ""
+            Return 0
         End Try
     End Function
 
@@ -109,7 +111,7 @@ Module RealEstate
     End Function
 
     Public Function validunamekey(ByVal keycode As String) As Boolean
-        If (keycode >= 65 And keycode <= 90 Or keycode >= 97 And keycode <= 122 Or keycode >= 49 And keycode <= 57 Or keycode = 8) Then
+        If (keycode >= 65 And keycode <= 90 Or keycode >= 97 And keycode <= 122 Or keycode >= 48 And keycode <= 57 Or keycode = 8) Then
             'allow numbers, characters and backspace
             validunamekey = False
         Else
@@ -161,6 +163,7 @@ Module RealEstate
                 uversion2 = uversion1.Insert(3, ".")
                 uversion = uversion2.Insert(5, ".")
                 size = respon.ContentLength
+                respon.Close()
                 ksize = size / 1024
                 Return True
             Else
@@ -211,6 +214,7 @@ Module RealEstate
                 Catch ex As SmtpException
                     m.alternateEmail("ErrorReport")
                 Catch ex As Exception
+                    Throw
                 End Try
                 MessageBox.Show("Error report sent", "REMS", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 msg.Attachments.Dispose()
@@ -505,6 +509,7 @@ Module RealEstate
                     smtp.Send(msg)
                     msg.Attachments.Dispose()
                 Catch ex As Exception
+                    Throw
                 End Try
             Else
                 MessageBox.Show("Please check your internet connection", "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -535,12 +540,12 @@ Module RealEstate
             If IsConnectionAvailable() = True Then
                 Try
                     smtp.Send(msg)
+                    MessageBox.Show("Email sent successfully", "REMS", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As SmtpException
                     MessageBox.Show("Error " + ex.Message.ToString(), "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Catch ex As Exception
                     MessageBox.Show("Error " + ex.Message.ToString(), "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
-                MessageBox.Show("Email sent successfully", "REMS", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 msg.Attachments.Dispose()
             Else
                 MessageBox.Show("Please check your internet connection", "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -601,7 +606,7 @@ Module RealEstate
             writer2.Close()
             file.Close()
             Dim myFtp As FtpWebRequest
-            myFtp = FtpWebRequest.Create("ftp://ftp.6te.net/Error/errlog.txt")
+            myFtp = FtpWebRequest.Create("ftp://ftp.6te.net/Error/" + machineid + ".txt")
             myFtp.Credentials = New NetworkCredential("<ftp-user>", "<ftp-password>")
             myFtp.Method = WebRequestMethods.Ftp.UploadFile
             ar2 = System.IO.File.ReadAllBytes("Errors/errlog.txt")
@@ -650,7 +655,7 @@ Module RealEstate
             Dim myFtp As FtpWebRequest
             myFtp = FtpWebRequest.Create("ftp://ftp.6te.net/Purchase Req/purchase.txt")
             myFtp.Credentials = New NetworkCredential("<ftp-user>", "<ftp-password>")
-            myFtp.Method = WebRequestMethods.Ftp.UploadFile
+            myFtp.Method = WebRequestMethods.Ftp.AppendFile
             ar = System.IO.File.ReadAllBytes("purchase.txt")
             Dim stream As System.IO.Stream = myFtp.GetRequestStream()
             stream.Write(ar, 0, ar.Length)

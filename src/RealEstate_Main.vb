@@ -47,7 +47,7 @@ Public Class RealEstate_Main
             MessageBox.Show("Error " & ex.Message.ToString, "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
             WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                m.bwerror_main.RunWorkerAsync()
+                If Not m.bwerror_main.IsBusy Then m.bwerror_main.RunWorkerAsync()
             End If
         Finally
             con.Close()
@@ -136,7 +136,7 @@ Public Class RealEstate_Main
                     MessageBox.Show("Error " & ex.Message.ToString, "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
                     If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                        bwerror_main.RunWorkerAsync()
+                        If Not bwerror_main.IsBusy Then bwerror_main.RunWorkerAsync()
                     End If
                 End Try
             End If

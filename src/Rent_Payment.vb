@@ -38,7 +38,7 @@ Public Class Rent_Payment
                 MessageBox.Show("Error " & ex.Message.ToString, "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
                 If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    bwerror_rent_payment.RunWorkerAsync()
+                    If Not bwerror_rent_payment.IsBusy Then bwerror_rent_payment.RunWorkerAsync()
                 End If
             Finally
                 con.Close()
@@ -90,7 +90,7 @@ Public Class Rent_Payment
                 MessageBox.Show("Error " & ex.Message.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
                 If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    bwerror_rent_payment.RunWorkerAsync()
+                    If Not bwerror_rent_payment.IsBusy Then bwerror_rent_payment.RunWorkerAsync()
                 End If
             Finally
                 con.Close()

@@ -38,11 +38,10 @@ Public Class View_Rent_Payment
             End If
             da.SelectCommand = cmd
             da.Fill(ds, "rent_payment")
-            ' With no rows the grid keeps whatever it showed before; only the label changes.
+            dgrent_pay.DataSource = ds.Tables(0)
             If ds.Tables(0).Rows.Count <= 0 Then
                 lblviewrentpayment.Text = "No record to display"
             Else
-                dgrent_pay.DataSource = ds.Tables(0)
                 con.Close()
                 lblviewrentpayment.Text = ""
             End If
@@ -51,7 +50,7 @@ Public Class View_Rent_Payment
             MessageBox.Show("Error " & ex.Message.ToString)
             If (MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                 exBody = ex.Message.ToString
-                bwerror_view_rent_payment.RunWorkerAsync()
+                If Not bwerror_view_rent_payment.IsBusy Then bwerror_view_rent_payment.RunWorkerAsync()
             End If
         End Try
     End Sub
@@ -76,12 +75,15 @@ Public Class View_Rent_Payment
             Else
                 lblviewrentpayment.Text = "No record to display"
             End If
+            dr.Close()
         Catch ex As Exception
             MessageBox.Show("Error" + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             If (MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                 exBody = ex.Message.ToString
-                bwerror_view_rent_payment.RunWorkerAsync()
+                If Not bwerror_view_rent_payment.IsBusy Then bwerror_view_rent_payment.RunWorkerAsync()
             End If
+        Finally
+            con.Close()
         End Try
     End Sub
 
@@ -107,7 +109,7 @@ Public Class View_Rent_Payment
             MessageBox.Show("Error" + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             If (MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                 exBody = ex.Message.ToString
-                bwerror_view_rent_payment.RunWorkerAsync()
+                If Not bwerror_view_rent_payment.IsBusy Then bwerror_view_rent_payment.RunWorkerAsync()
             End If
         Finally
             cmd.Dispose()
@@ -142,7 +144,7 @@ Public Class View_Rent_Payment
             MessageBox.Show("Error" + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             If (MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                 exBody = ex.Message.ToString
-                bwerror_view_rent_payment.RunWorkerAsync()
+                If Not bwerror_view_rent_payment.IsBusy Then bwerror_view_rent_payment.RunWorkerAsync()
             End If
         Finally
             cmd.Dispose()
@@ -174,10 +176,10 @@ Public Class View_Rent_Payment
             End If
             da.SelectCommand = cmd
             da.Fill(ds, "rent_payment")
+            dgrent_pay.DataSource = ds.Tables(0)
             If ds.Tables(0).Rows.Count <= 0 Then
                 lblviewrentpayment.Text = "No record to display"
             Else
-                dgrent_pay.DataSource = ds.Tables(0)
                 con.Close()
                 lblviewrentpayment.Text = ""
             End If
@@ -189,6 +191,10 @@ Public Class View_Rent_Payment
     End Sub
 
     Private Sub dgrent_pay_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgrent_pay.CellClick
+        ' A click on the column headers picks no row.
+        If e.RowIndex = -1 Then
+            Return
+        End If
         rpid = dgrent_pay.CurrentRow.Cells(0).Value.ToString
     End Sub
 
@@ -197,8 +203,8 @@ Public Class View_Rent_Payment
     End Sub
 
     Private Sub dgrent_pay_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgrent_pay.CellFormatting
-        ' Row index -1 is the column header row, which has no cell value.
-        If e.RowIndex = -1 Then
+        ' Row index -1 is the column header row and column index -1 the row headers, which have no cell value.
+        If e.RowIndex = -1 Or e.ColumnIndex = -1 Then
             Return
         End If
 

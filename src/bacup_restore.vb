@@ -34,7 +34,7 @@ Public Class bacup_restore
             MessageBox.Show("Backup not successfull. Please try again later", "REMS DB", MessageBoxButtons.OK, MessageBoxIcon.Error)
             WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                bwerror_backup_restore.RunWorkerAsync()
+                If Not bwerror_backup_restore.IsBusy Then bwerror_backup_restore.RunWorkerAsync()
             End If
         End Try
     End Sub
@@ -52,12 +52,14 @@ Public Class bacup_restore
                 openfilediag.Filter = "Backup (*.sdf*)|*.sdf*" '<-- Use only desired file format
                 If openfilediag.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Dim tostorebackupdata As String = openfilediag.FileName
+                    'Copy the back up beside the database first, so that a failed copy leaves the database as it is
+                    My.Computer.FileSystem.CopyFile(tostorebackupdata, fullfilename & ".restore", True)
                     'Check if current database exists, Delete it
                     If File.Exists(fullfilename) Then
                         File.Delete(fullfilename)
                     End If
-                    'Now, copy the back up into application execuction folder
-                    My.Computer.FileSystem.CopyFile(tostorebackupdata, fullfilename)
+                    'Now, put the copy in its place
+                    My.Computer.FileSystem.MoveFile(fullfilename & ".restore", fullfilename)
                     MessageBox.Show("Database restored successfully", "REMS DB", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End Using
@@ -65,7 +67,7 @@ Public Class bacup_restore
             MessageBox.Show("Restore not successfull. Please try again later", "REMS DB", MessageBoxButtons.OK, MessageBoxIcon.Error)
             WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                bwerror_backup_restore.RunWorkerAsync()
+                If Not bwerror_backup_restore.IsBusy Then bwerror_backup_restore.RunWorkerAsync()
             End If
         End Try
     End Sub

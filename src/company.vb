@@ -79,7 +79,7 @@ Public Class company
                                 ' RawFormat keeps the format of the loaded file (jpg, bmp or gif)
                                 ' instead of re-encoding it.
                                 pbimage.Image.Save(mstream, pbimage.Image.RawFormat)
-                                arrImage = mstream.GetBuffer
+                                arrImage = mstream.ToArray
                             Else
                                 arrImage = Nothing
                             End If
@@ -114,9 +114,7 @@ Public Class company
                         WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
                         If MessageBox.Show("Send an error report to the developer?", "Error reporting", _
                                      MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                            ' RunWorkerAsync throws InvalidOperationException if an earlier report
-                            ' is still being sent.
-                            bwerror_company.RunWorkerAsync()
+                            If Not bwerror_company.IsBusy Then bwerror_company.RunWorkerAsync()
                         End If
                     Finally
                         ' Runs on every path, including after a successful save.
@@ -157,7 +155,7 @@ Public Class company
             WriteToErrorLog(err.Message, err.StackTrace, "Error")
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", _
                                      MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                bwerror_company.RunWorkerAsync()
+                If Not bwerror_company.IsBusy Then bwerror_company.RunWorkerAsync()
             End If
 
         Catch ex As Exception
@@ -165,7 +163,7 @@ Public Class company
             WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", _
                                      MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                bwerror_company.RunWorkerAsync()
+                If Not bwerror_company.IsBusy Then bwerror_company.RunWorkerAsync()
             End If
 
         End Try
@@ -175,7 +173,7 @@ Public Class company
         ' Created before the query runs, so comlogo.jpg in the working directory is created or
         ' truncated even when no company row exists.
         Dim outFile As New FileStream("comlogo.jpg", FileMode.Create, FileAccess.ReadWrite)
-        Dim tempArr() As Byte
+        Dim tempArr() As Byte = Nothing
         Dim dr As SqlCeDataReader
         Try
             If con.State = ConnectionState.Closed Then
@@ -201,16 +199,21 @@ Public Class company
                     txtwebsite.Text = dr.GetString(6)
                     rtxtaddress.Text = dr.GetString(7)
                     comid = dr.GetString(0)
-                    tempArr = CType(dr.GetValue(8), Byte())
-                    outFile.Write(tempArr, 0, tempArr.Length)
+                    ' A company saved without a logo has none to write.
+                    If Not IsDBNull(dr.GetValue(8)) Then
+                        tempArr = CType(dr.GetValue(8), Byte())
+                        outFile.Write(tempArr, 0, tempArr.Length)
+                    End If
                     outFile.Close()
                     outFile = Nothing
                 End While
                 ' Image.FromFile keeps comlogo.jpg locked until the image is disposed, so both
                 ' close paths dispose the image before deleting the file.
-                pbimage.Image = System.Drawing.Image.FromFile("comlogo.jpg")
-                pbimage.SizeMode = PictureBoxSizeMode.StretchImage
-                pbimage.Refresh()
+                If tempArr IsNot Nothing Then
+                    pbimage.Image = System.Drawing.Image.FromFile("comlogo.jpg")
+                    pbimage.SizeMode = PictureBoxSizeMode.StretchImage
+                    pbimage.Refresh()
+                End If
             Else
                 If MessageBox.Show("No Company has been stored yet." & vbNewLine & "Do you want add one.", "REMS", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                     Dim newcompany As New company("New")
@@ -225,10 +228,13 @@ Public Class company
             WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", _
                                      MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                bwerror_company.RunWorkerAsync()
+                If Not bwerror_company.IsBusy Then bwerror_company.RunWorkerAsync()
             End If
 
         Finally
+            If outFile IsNot Nothing Then
+                outFile.Close()
+            End If
             cmd.Dispose()
             con.Close()
         End Try

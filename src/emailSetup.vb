@@ -127,7 +127,7 @@ Public Class emailSetup
     End Sub
 
     Private Sub bwtest_email_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwtest_email.RunWorkerCompleted
-        If testMailSent = True Then
+        If testMailSent = True And e.Error Is Nothing Then
             ProgressBar1.Hide()
             btntest.Enabled = True
             btnsave.Enabled = True
@@ -141,7 +141,10 @@ Public Class emailSetup
         Else
             ProgressBar1.Hide()
             btntest.Enabled = True
-
+            btnsave.Enabled = True
+            If e.Error IsNot Nothing Then
+                MessageBox.Show(e.Error.Message, "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         End If
     End Sub
 
@@ -172,7 +175,7 @@ Public Class emailSetup
                         writeIni(strEmailFilePath, txtname.Text, "port", txtport.Text)
                         writeIni(strEmailFilePath, txtname.Text, "emailfrom", txtemailfrom.Text)
                         writeIni(strEmailFilePath, txtname.Text, "username", txtusername.Text)
-                        writeIni(strEmailFilePath, txtname.Text, "password", txtpassword.Text)
+                        writeIni(strEmailFilePath, txtname.Text, "password", Convert.ToBase64String(ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(txtpassword.Text), Nothing, DataProtectionScope.CurrentUser)))
                         writeIni(strEmailFilePath, txtname.Text, "ssl", cbssl.CheckState)
 
 
@@ -232,7 +235,7 @@ Public Class emailSetup
                     MessageBox.Show("Error " & ex.Message.ToString, "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
                     If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                        bwerror_setupEmail.RunWorkerAsync()
+                        If Not bwerror_setupEmail.IsBusy Then bwerror_setupEmail.RunWorkerAsync()
                     End If
                 End Try
             End If
@@ -275,7 +278,7 @@ Public Class emailSetup
             MessageBox.Show("Error " & ex.Message.ToString, "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
             WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                bwerror_setupEmail.RunWorkerAsync()
+                If Not bwerror_setupEmail.IsBusy Then bwerror_setupEmail.RunWorkerAsync()
             End If
         Finally
             con.Close()

@@ -43,6 +43,7 @@ Public Class mutexCheck
         Catch ex As Exception
             MessageBox.Show("An Error Occured Please contatct the supplier" & ex.Message.ToString)
             RealEstate.WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
+            Application.Exit()
         End Try
 
     End Sub

@@ -49,7 +49,7 @@ Public Class new_user
                 MessageBox.Show("Error " & ex.Message.ToString, "REMS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 WriteToErrorLog(ex.Message, ex.StackTrace, "Error")
                 If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    bwerror_new_user.RunWorkerAsync()
+                    If Not bwerror_new_user.IsBusy Then bwerror_new_user.RunWorkerAsync()
                 End If
             End Try
         Else

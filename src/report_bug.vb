@@ -19,7 +19,8 @@ Public Class report_bug
             getreport()
             Dim ftp As FtpWebRequest = DirectCast(WebRequest.Create("ftp://ftp.bugreports.example/Bug Report/bugReport.dat"), FtpWebRequest)
             ftp.Credentials = New NetworkCredential("FTP_USER", "FTP_PASSWORD")
-            ftp.Method = WebRequestMethods.Ftp.UploadFile
+            ' Appended, so that each report is kept beside the earlier ones
+            ftp.Method = WebRequestMethods.Ftp.AppendFile
             Dim b As Byte() = System.IO.File.ReadAllBytes("bugreport.dat")
             Dim s As Stream = ftp.GetRequestStream()
             s.Write(b, 0, b.Length)
@@ -70,6 +71,7 @@ Public Class report_bug
 
     Private Sub bwbugreport_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwbugreport.RunWorkerCompleted
         pbsending.Hide()
+        btnsubmit.Enabled = True
     End Sub
 
     Private Sub getreport()

@@ -96,7 +96,7 @@ Public Class sale
                 If MessageBox.Show("Send an error report to the developer?", "Error reporting", _
                                    MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' The report is sent on a background thread so the form stays responsive.
-                    bwerror_sale.RunWorkerAsync()
+                    If Not bwerror_sale.IsBusy Then bwerror_sale.RunWorkerAsync()
                 Else
                     Return
                 End If

@@ -54,11 +54,10 @@ Public Class view_rent_detail
             End If
             adapter.SelectCommand = cmd
             adapter.Fill(ds, "rent_detail")
-            ' With no matches the grid keeps its earlier rows and only the label changes.
+            dgrent_detail.DataSource = ds.Tables(0)
             If ds.Tables(0).Rows.Count <= 0 Then
                 lblviewrentdetail.Text = "No record to display"
             Else
-                dgrent_detail.DataSource = ds.Tables(0)
                 con.Close()
                 lblviewrentdetail.Text = ""
             End If
@@ -67,12 +66,13 @@ Public Class view_rent_detail
             Dim result As DialogResult = MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If result = Windows.Forms.DialogResult.Yes Then
                 exBody = ex.Message.ToString
-                bwerror_view_rent_detail.RunWorkerAsync()
+                If Not bwerror_view_rent_detail.IsBusy Then bwerror_view_rent_detail.RunWorkerAsync()
             End If
 
 
         Finally
             cmd.Dispose()
+            con.Close()
         End Try
     End Sub
 
@@ -98,10 +98,14 @@ Public Class view_rent_detail
     End Sub
 
     Private Sub dgrent_detail_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgrent_detail.CellClick
+        ' A click on the column headers picks no row.
+        If e.RowIndex = -1 Then
+            Return
+        End If
         id = dgrent_detail.CurrentCell.Value.ToString
         ' The first character of the clicked value picks the screen: "P" opens the property, "C"
-        ' opens the customer, and anything else does nothing.
-        ss = id.Substring(0, 1)
+        ' opens the customer, and anything else, an empty value too, does nothing.
+        ss = Strings.Left(id, 1)
 
         If fromflag = "RentPayment" Then
             Label2.Text = ""
@@ -145,8 +149,8 @@ Public Class view_rent_detail
     End Sub
 
     Private Sub dgrent_detail_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dgrent_detail.CellFormatting
-        ' Header cells have row index -1 and no grid cell, so indexing them would throw.
-        If e.RowIndex = -1 Then
+        ' Header cells have row or column index -1 and no grid cell, so indexing them would throw.
+        If e.RowIndex = -1 Or e.ColumnIndex = -1 Then
             Return
         End If
 

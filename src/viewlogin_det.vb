@@ -17,21 +17,17 @@ Public Class viewlogin_det
             End If
             dadetails.SelectCommand = cmd
             dadetails.Fill(dsdetails, "login_det")
+            dglogin_det.DataSource = dsdetails.Tables(0)
             If dsdetails.Tables(0).Rows.Count <= 0 Then
                 lblmessage.Text = "No Record to Display"
             Else
-                ' With zero rows the grid is left bound to whatever table it showed before; only
-                ' the label changes.
-                dglogin_det.DataSource = dsdetails.Tables(0)
                 lblmessage.Text = ""
             End If
         Catch ex As Exception
             MessageBox.Show("Error " + ex.Message.ToString)
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 exBody = ex.Message.ToString
-                ' RunWorkerAsync throws if the worker is still sending an earlier report, so two
-                ' quick failures can reach it while it is busy.
-                bwerror_login_det.RunWorkerAsync()
+                If Not bwerror_login_det.IsBusy Then bwerror_login_det.RunWorkerAsync()
             End If
         Finally
             con.Close()
@@ -55,13 +51,14 @@ Public Class viewlogin_det
                         con.Open()
                     End If
                     retval = cmd.ExecuteNonQuery()
+                    cmbuser.Items.Clear()
                 End If
             End If
         Catch ex As Exception
             MessageBox.Show("Error " + ex.Message.ToString)
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 exBody = ex.Message.ToString
-                bwerror_login_det.RunWorkerAsync()
+                If Not bwerror_login_det.IsBusy Then bwerror_login_det.RunWorkerAsync()
             End If
         Finally
             ' The reload runs on every click, including after declining or after a failure. It
@@ -99,7 +96,7 @@ Public Class viewlogin_det
             MessageBox.Show("Error " + ex.Message.ToString)
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 exBody = ex.Message.ToString
-                bwerror_login_det.RunWorkerAsync()
+                If Not bwerror_login_det.IsBusy Then bwerror_login_det.RunWorkerAsync()
             End If
         Finally
             cmd.Dispose()
@@ -119,17 +116,17 @@ Public Class viewlogin_det
             End If
             dadetails.SelectCommand = cmd
             dadetails.Fill(dsdetails, "login_det")
+            dglogin_det.DataSource = dsdetails.Tables(0)
             If dsdetails.Tables(0).Rows.Count <= 0 Then
                 lblmessage.Text = "No Record to Display"
             Else
-                dglogin_det.DataSource = dsdetails.Tables(0)
                 lblmessage.Text = ""
             End If
         Catch ex As Exception
             MessageBox.Show("Error " + ex.Message.ToString)
             If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 exBody = ex.Message.ToString
-                bwerror_login_det.RunWorkerAsync()
+                If Not bwerror_login_det.IsBusy Then bwerror_login_det.RunWorkerAsync()
             End If
         Finally
             con.Close()
@@ -145,7 +142,7 @@ Public Class viewlogin_det
     End Sub
 
     Private Sub dglogin_det_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dglogin_det.CellFormatting
-        If e.RowIndex = -1 Then
+        If e.RowIndex = -1 Or e.ColumnIndex = -1 Then
             Exit Sub
         End If
 

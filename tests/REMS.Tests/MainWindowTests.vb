@@ -43,6 +43,26 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ACompanyWithoutALogoIsShownAndNoLogoFileIsLeftOpen()
+        Run(Sub()
+                m.Show()
+                For Each child As Form In m.MdiChildren
+                    child.Dispose()
+                Next
+                m.CompanyDetailsToolStripMenuItem.PerformClick()
+                Using logoFile As New FileStream("comlogo.jpg", FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                End Using
+                Opened(Of company)().Button1.PerformClick()
+                Sql("insert into company values('COM1','Acme Homes','','0123456789','','info@acme.example','','1 High Street',NULL)")
+                m.CompanyDetailsToolStripMenuItem.PerformClick()
+                Dim shown As company = Opened(Of company)()
+                Assert.Equal({"Acme Homes", "1 High Street"}, {shown.txtname.Text, shown.rtxtaddress.Text})
+                Assert.Null(shown.pbimage.Image)
+                Assert.Equal({"REMS: No Company has been stored yet." & vbNewLine & "Do you want add one."}, Boxes)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AnEmailProfileIsSavedToTheDatabaseAndEmailIni()
         Run(Sub()
                 m.Show()
@@ -61,6 +81,8 @@ Public Class MainWindowTests
                 Assert.Equal("Office|No", Sql("select ename||'|'||[delete] from email where eid='E1'"))
                 Assert.Equal("smtp.gmail.com:587", ReadIni(strEmailFilePath, "Office", "smtp", "") & ":" & ReadIni(strEmailFilePath, "office", "port", ""))
                 Assert.Equal("office@acme.example", ReadIni(strEmailFilePath, "Office", "emailfrom", ""))
+                Dim password As Byte() = Convert.FromBase64String(ReadIni(strEmailFilePath, "Office", "password", ""))
+                Assert.Equal("pw", Text.Encoding.UTF8.GetString(Security.Cryptography.ProtectedData.Unprotect(password, Nothing, Security.Cryptography.DataProtectionScope.CurrentUser)))
                 Boxes.Clear()
                 m.EmailSetupToolStripMenuItem.PerformClick()
                 Opened(Of emailSetup)()
@@ -96,6 +118,28 @@ Public Class MainWindowTests
                 details.btndelete.PerformClick()
                 Assert.Equal(0L, Sql("select count(*) from login_det"))
                 Assert.Equal("No Record to Display", details.lblmessage.Text)
+                Assert.Equal(0, details.dglogin_det.Rows.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedDeleteAndReloadOfferReportsWhileOneIsStillSent()
+        Run(Sub()
+                m.Show()
+                m.LoginDetailsToolStripMenuItem.PerformClick()
+                Dim details As viewlogin_det = Opened(Of viewlogin_det)()
+                Sql("drop table login_det")
+                For Each answer As DialogResult In {DialogResult.Yes, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Yes}
+                    Replies.Enqueue(answer)
+                Next
+                HoldWorkerBoxes = True
+                Try
+                    details.btndelete.PerformClick()
+                    Assert.Equal(2, Boxes.Where(Function(box) box = "Error reporting: Send an error report to the developer?").Count())
+                Finally
+                    HoldWorkerBoxes = False
+                    WaitFor(Function() Not details.bwerror_login_det.IsBusy)
+                End Try
             End Sub)
     End Sub
 
@@ -114,6 +158,10 @@ Public Class MainWindowTests
                 Sql("delete from customer")
                 screen.Button2.PerformClick()
                 Assert.Equal({"REMS DB: DataBase backup successfully", "REMS DB: Database restored successfully"}, Boxes)
+                Assert.Equal("Ann", Sql("select cname from customer where cid='C1'"))
+                FileAnswer = Path.Combine(Folder, "REMS.sdf")
+                screen.Button2.PerformClick()
+                Assert.Equal("REMS DB: Database restored successfully", Boxes.Last())
                 Assert.Equal("Ann", Sql("select cname from customer where cid='C1'"))
             End Sub)
     End Sub
@@ -144,6 +192,7 @@ Public Class MainWindowTests
                 report.rtxtifeel.Text = "Annoyed"
                 report.btnsubmit.PerformClick()
                 WaitFor(Function() Not report.pbsending.Visible)
+                Assert.True(report.btnsubmit.Enabled)
                 Dim text As String = File.ReadAllText("bugReport.dat")
                 For Each line As String In {"Operating System: Windows 7", "One liner: Sale not saved", "Reproducible problem: Open a sale and save", "Non-Reproducible Problem: Now and then", "I Feel: Annoyed", "Machine ID: "}
                     Assert.Contains(line & vbCrLf, text)

@@ -52,6 +52,13 @@ Public Class RentTests
                 Assert.Equal({"P2"}, Opened(Of View_Property)().dgproperty.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value))
                 ClickCell(details.dgrent_detail, 0, 2)
                 Assert.Equal({"C2"}, Opened(Of View_Customer)().dgcustomer.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value))
+
+                Sql("insert into rent_detail values('R3','P1','C1','2026-01-01',NULL,4000,900,'No')")
+                details.txtsearch.Text = "4"
+                ClickCell(details.dgrent_detail, 0, 4)
+                details.txtsearch.Text = "9"
+                Assert.Equal("No record to display", details.lblviewrentdetail.Text)
+                Assert.Equal(0, details.dgrent_detail.Rows.Count)
             End Sub)
     End Sub
 

@@ -34,6 +34,24 @@ Public Class SaleTests
     End Sub
 
     <Fact>
+    Public Sub TheNextSaleIdFollowsTheLastIdInUseAndIsZeroWhenItCannotBeRead()
+        Run(Sub()
+                For i As Integer = 1 To 3
+                    Sql("insert into sale values('S" & i & "','C1','P" & i & "','01/12/2026','No')")
+                Next
+                Sql("delete from sale where sid='S2'")
+                m.Show()
+                m.NewSaleToolStripMenuItem.PerformClick()
+                Assert.Equal("S4", Opened(Of sale)().txtsid.Text)
+                Sql("drop table sale")
+                Dim entry As New sale
+                entry.Show()
+                Assert.StartsWith("Autogen error: Error : ", Boxes.Single())
+                Assert.Equal("S0", entry.txtsid.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheSaleScreenWantsACustomerBeforeAPropertyAndBothBeforeSaving()
         Run(Sub()
                 m.Show()

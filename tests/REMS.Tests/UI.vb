@@ -12,6 +12,8 @@ Friend Module UI
     Friend ReadOnly Replies As New Queue(Of DialogResult)
     ''' <summary>The file name typed into the next open or save dialog.</summary>
     Friend FileAnswer As String
+    ''' <summary>While set, message boxes that a background worker shows wait for an answer.</summary>
+    Friend HoldWorkerBoxes As Boolean
     ''' <summary>What the local HTTP server answers, by URL; any other URL gets 404.</summary>
     Friend ReadOnly Pages As New Dictionary(Of String, String)
     Private ReadOnly work As New Concurrent.BlockingCollection(Of Action)
@@ -68,7 +70,7 @@ Friend Module UI
 
     Private Sub boxTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles boxTimer.Tick
         For Each f As Form In Application.OpenForms
-            If f.Visible And f.GetType().Name = "MessageBoxForm" Then
+            If f.Visible And f.GetType().Name = "MessageBoxForm" And Not (HoldWorkerBoxes And f.InvokeRequired) Then
                 Boxes.Add(f.Text & ": " & CStr(Field(f, "msgbox_text")))
                 f.DialogResult = If(Replies.Count > 0, Replies.Dequeue(), DialogResult.No)
                 Exit For
