@@ -65,9 +65,7 @@ Public Class Enter_info
     Private Sub txtemail_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtemail.Leave
         If txtemail.Text <> "" Then
             If EmailAddressCheck(txtemail.Text) = False Then
-                If EmailAddressCheck(txtemail.Text) = False Then
-                    lblmessage.Text = "Please enter a valid email"
-                End If
+                lblmessage.Text = "Please enter a valid email"
                 Button1.Enabled = False
             Else
                 Button1.Enabled = True
