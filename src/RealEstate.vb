@@ -63,11 +63,6 @@ Module RealEstate
         Else
             EmailAddressCheck = False
         End If
-
-        'validate first-level domain
-        Dim domainArray As Array = Split(emailAddress, "@")
-        Dim domainName As String = domainArray(UBound(domainArray))
-
     End Function
 
     'validation function for checking codes for characters
@@ -121,8 +116,8 @@ Module RealEstate
 
     Public Function validwebaddress(ByVal webaddress As String) As Boolean
         Dim patt As String = "((mailto\:|(news|(ht|f)tp(s?))\://){1}\S+)"
-        Dim m As Match = Regex.Match(webaddress, patt)
-        If m.Success Then
+        Dim webAddressMatch As Match = Regex.Match(webaddress, patt)
+        If webAddressMatch.Success Then
             Return True
         Else
             Return False
@@ -259,29 +254,24 @@ Module RealEstate
     End Sub
 
     Public Function IsOpen(nameForm As Form) As Boolean
-        Dim formOpen As Boolean = False
-        Dim ff As Form
-        For Each ff In m.MdiChildren
-            If ff.Name.Equals(nameForm.Name) Then
-                formOpen = True
-                Return formOpen
+        Dim child As Form
+        For Each child In m.MdiChildren
+            If child.Name.Equals(nameForm.Name) Then
+                Return True
             End If
         Next
 
-        Return formOpen
+        Return False
     End Function
 
     Public Function exitIsOpen() As Boolean
-        Dim Iterator As Integer
-        Dim IsOpen As Boolean = False
+        Dim openChildren As Integer
 
-        Iterator = m.MdiChildren.GetLength(0)
-        If Iterator > 0 Then
-            IsOpen = True
-            Return IsOpen
+        openChildren = m.MdiChildren.GetLength(0)
+        If openChildren > 0 Then
+            Return True
         Else
-            IsOpen = False
-            Return IsOpen
+            Return False
         End If
     End Function
 
