@@ -13,7 +13,7 @@ Module RealEstate
     Public con As New SqlCeConnection(cs)
     Public ds As New DataSet
     Public cmd As SqlCeCommand
-    Public sql, uversion, uversion1, uversion2, mid, actkey, cpuid, installdir, strfilepath, replyMessage, send, username, utype, downuri, compname, compadd, compmob, complicense, compweb, compemail, compfax, comid As String
+    Public sql, uversion, mid, actkey, cpuid, installdir, strfilepath, replyMessage, send, username, utype, downuri, compname, compadd, compmob, complicense, compweb, compemail, compfax, comid As String
     Public updateavail, exitflag, compflag, restart, testMailSent, registered As Boolean
     Public version, ksize, a, sent As Integer
     Public client As New System.Net.WebClient
@@ -125,12 +125,12 @@ Module RealEstate
     End Function
 
     Public Function Updater() As Boolean
-        Dim u1 As String = "http://downloads.example/REMS/updates/version.txt"
+        Dim versionuri As String = "http://downloads.example/REMS/updates/version.txt"
         downuri = "http://downloads.example/REMS/updates/REMS Setup.msi"
         Try
             Dim rb As Integer
             Dim total As Integer
-            Dim request As HttpWebRequest = HttpWebRequest.Create(u1.ToString)
+            Dim request As HttpWebRequest = HttpWebRequest.Create(versionuri)
             Dim respon As HttpWebResponse = request.GetResponse()
             Dim save As Stream = respon.GetResponseStream
             Dim databytes As Byte() = New Byte(100000) {}
@@ -154,9 +154,7 @@ Module RealEstate
             If version > CInt(Application.ProductVersion.Replace(".", "")) Then
                 request = HttpWebRequest.Create(downuri)
                 respon = request.GetResponse()
-                uversion1 = CStr(version).Insert(1, ".")
-                uversion2 = uversion1.Insert(3, ".")
-                uversion = uversion2.Insert(5, ".")
+                uversion = CStr(version).Insert(1, ".").Insert(3, ".").Insert(5, ".")
                 size = respon.ContentLength
                 respon.Close()
                 ksize = size / 1024
