@@ -373,20 +373,19 @@ Module RealEstate
 
     Public Function driveser() As String
         Dim ser As String = ""
-        Dim ser1 As String = ""
         Try
             Dim objWMIService As New Management.ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_DiskDrive")
             For Each drive As Management.ManagementObject In objWMIService.Get()
                 If (drive("SerialNumber") <> "") Then
-                    ser1 = drive("SerialNumber")
+                    ser = drive("SerialNumber")
                 End If
-                Debug.Print(drive("Model") + ":" + ser1)
+                Debug.Print(drive("Model") + ":" + ser)
 
             Next
         Catch ex As Exception
             MessageBox.Show("An error occurred while querying for WMI data: " + ex.Message)
         End Try
-        driveser = ser1
+        driveser = ser
     End Function
 
     Public Sub getcpuid()
@@ -585,23 +584,22 @@ Module RealEstate
     Public Sub sendErrorReport()
         Try
             machineid = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS\rtier", "MachineID", "")
-            Dim ar, ar2 As Byte()
+            Dim ar As Byte()
             Dim file As New FileStream("Errors/errlog.txt", FileMode.Append, FileAccess.Write, FileShare.ReadWrite)
-            Dim writer2 As New StreamWriter(file)
-            ar = System.Text.Encoding.ASCII.GetBytes(machineid)
-            writer2.Write("***************Machine ID****************************" & vbNewLine)
-            writer2.Write(machineid)
-            writer2.Close()
+            Dim writer As New StreamWriter(file)
+            writer.Write("***************Machine ID****************************" & vbNewLine)
+            writer.Write(machineid)
+            writer.Close()
             file.Close()
             Dim myFtp As FtpWebRequest
             myFtp = FtpWebRequest.Create("ftp://ftp.6te.net/Error/" + machineid + ".txt")
             myFtp.Credentials = New NetworkCredential("<ftp-user>", "<ftp-password>")
             myFtp.Method = WebRequestMethods.Ftp.UploadFile
-            ar2 = System.IO.File.ReadAllBytes("Errors/errlog.txt")
-            Dim stream2 As System.IO.Stream = myFtp.GetRequestStream()
-            stream2.Write(ar2, 0, ar2.Length)
-            stream2.Close()
-            stream2.Dispose()
+            ar = System.IO.File.ReadAllBytes("Errors/errlog.txt")
+            Dim stream As System.IO.Stream = myFtp.GetRequestStream()
+            stream.Write(ar, 0, ar.Length)
+            stream.Close()
+            stream.Dispose()
 
             MessageBox.Show("Error report sent", "REMS", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
@@ -631,14 +629,13 @@ Module RealEstate
     Public Sub SendPurchaseReq(ByVal emailid As String, ByVal remark As String)
         Try
             machineid = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS\rtier", "MachineID", "")
-            machineid = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\LanneRen\REMS\rtier", "MachineID", "")
             Dim ar As Byte()
             Dim file As New FileStream("purchase.txt", FileMode.Create, FileAccess.ReadWrite, FileShare.Delete)
-            Dim writer2 As New StreamWriter(file)
-            writer2.Write("Email Id: " & emailid & vbNewLine)
-            writer2.Write("Remark: " & remark & vbNewLine)
-            writer2.Write("Machine ID: " & machineid & vbNewLine)
-            writer2.Close()
+            Dim writer As New StreamWriter(file)
+            writer.Write("Email Id: " & emailid & vbNewLine)
+            writer.Write("Remark: " & remark & vbNewLine)
+            writer.Write("Machine ID: " & machineid & vbNewLine)
+            writer.Close()
             file.Close()
             Dim myFtp As FtpWebRequest
             myFtp = FtpWebRequest.Create("ftp://ftp.6te.net/Purchase Req/purchase.txt")
