@@ -39,7 +39,6 @@ Public Class sale
     End Sub
 
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
-        Dim ex As Exception
         ' All three IDs are required. The text boxes are read-only, so they are filled only by the
         ' constructors, sale_Load or autogen. The date picker always holds a value.
         If txtcid.Text <> "" And txtpid.Text <> "" And txtsid.Text <> "" Then
@@ -65,19 +64,17 @@ Public Class sale
                 MessageBox.Show(retval & " record added", "Insert Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 cmd.Dispose()
 
-                'update property satus
+                'update property status
                 sql = "update property set status ='Sold' where pid =?"
                 cmd = New SqlCeCommand(sql, con)
-                ' The parameter name is ignored. This value fills the single "?" and is the
-                ' property ID from txtpid.
-                cmd.Parameters.AddWithValue("@satus", txtpid.Text)
+                cmd.Parameters.AddWithValue("@pid", txtpid.Text)
                 retval = cmd.ExecuteNonQuery()
                 cmd.Dispose()
 
                 'update linked field in customer
                 sql = "Update customer set linked='Yes' where cid=?"
                 cmd = New SqlCeCommand(sql, con)
-                cmd.Parameters.AddWithValue("@linked", txtcid.Text)
+                cmd.Parameters.AddWithValue("@cid", txtcid.Text)
                 retval = cmd.ExecuteNonQuery()
                 cmd.Dispose()
 
@@ -86,7 +83,7 @@ Public Class sale
                 ' The next sale ID has just been generated, so only the customer and property IDs
                 ' are cleared. The sale date is kept for the next entry.
                 clearData()
-            Catch ex
+            Catch ex As Exception
                 MessageBox.Show("Error " & ex.Message.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 'write to error log file
