@@ -13,13 +13,13 @@ Public Class view_rent_detail
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Sub New(ByVal fromflg As String)
+    Sub New(ByVal fromflag As String)
 
         ' This call is required by the designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        fromflag = fromflg  
+        Me.fromflag = fromflag
     End Sub
 
     Private Sub view_rent_detail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -63,8 +63,7 @@ Public Class view_rent_detail
             End If
         Catch ex As Exception
             MessageBox.Show("Error " & ex.Message.ToString)
-            Dim result As DialogResult = MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            If result = Windows.Forms.DialogResult.Yes Then
+            If MessageBox.Show("Send an error report to the developer?", "Error reporting", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 exBody = ex.Message.ToString
                 If Not bwerror_view_rent_detail.IsBusy Then bwerror_view_rent_detail.RunWorkerAsync()
             End If
