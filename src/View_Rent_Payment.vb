@@ -113,12 +113,12 @@ Public Class View_Rent_Payment
             End If
         Finally
             cmd.Dispose()
-            ' The connection is closed on every path here, so getRpid has to open it again.
+            ' The connection is closed on every path here, so getRentId has to open it again.
             con.Close()
         End Try
     End Sub
 
-    Public Sub getRpid()
+    Public Sub getRentId()
 
         sql = "select rent_id from rent_detail where cid = @cid  and [delete]='No'"
         Try
@@ -157,9 +157,9 @@ Public Class View_Rent_Payment
         ' instead of reusing the previous customer's values.
         cid = ""
         id = ""
-        ' getCid must run before getRpid, which reads the cid it sets.
+        ' getCid must run before getRentId, which reads the cid it sets.
         getCid()
-        getRpid()
+        getRentId()
         If cid <> "" And id <> "" Then
 
             Dim da As New SqlServerCe.SqlCeDataAdapter
