@@ -13,7 +13,6 @@ Public Class bacup_restore
         Try
             Using savefiledialogbackup As New SaveFileDialog '<-- Prompt User to select a folder and a file name
                 Dim tosavebackupfilename As String = Path.GetFileName(fullfilename) '<-- get database file name
-                tosavebackupfilename = "REMS.sdf"
                 savefiledialogbackup.FileName = tosavebackupfilename '<-- add the backup database file name 
                 savefiledialogbackup.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop '<-- Directory to save file
                 savefiledialogbackup.Title = "Select backup location" '<-- Form title
