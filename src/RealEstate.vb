@@ -25,7 +25,7 @@ Module RealEstate
 
     'Function for autogeneration
     Public Function autogen(ByVal id As String, ByVal table As String, ByVal n As Integer) As Integer
-        Dim count As String
+        Dim largest As String
         Dim last As Integer
         Try
             If con.State = ConnectionState.Closed Then
@@ -36,10 +36,10 @@ Module RealEstate
             cmd = New SqlCeCommand(sql, con)
             'the number follows the n characters of the id's prefix
             cmd.Parameters.AddWithValue("@start", n + 1)
-            count = cmd.ExecuteScalar.ToString()
-            If count <> "" Then
-                'If count <> "" then store value of id in last
-                last = count
+            largest = cmd.ExecuteScalar.ToString()
+            If largest <> "" Then
+                'If largest <> "" then store value of id in last
+                last = largest
             Else
                 last = 0
             End If
